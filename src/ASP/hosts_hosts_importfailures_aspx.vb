@@ -9,6 +9,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Partial Public Class hosts_hosts_importfailures_aspx
         Inherits Global.hosts_hosts_importfailures
+        Implements System.Web.SessionState.IRequiresSessionState
 
         ''' <summary>
         ''' Shared by all instances of this page; New fills them on the first construction only.
@@ -128,7 +129,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControllitHead() As WebControls.Literal
             Dim literal As New WebControls.Literal()
-            litHead = literal
+            MyBase.litHead = literal
             literal.ID = "litHead"
             Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 660, 43, False})
             Return literal
@@ -146,9 +147,9 @@ Namespace ASP
 
         Private Sub __Render__control7(ByVal __w As HtmlTextWriter, ByVal parameterContainer As Control)
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/hosts/hosts/importfailures.aspx", 742, 349, True})
-            ' Writes the first 349 bytes of the shared string resource, which is the style block
+            ' Writes the first 198 bytes of the shared string resource, which is the style block
             ' up to the sprite URL.
-            Me.WriteUTF8ResourceString(__w, 0, 349, True)
+            Me.WriteUTF8ResourceString(__w, 0, 198, True)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/hosts/hosts/importfailures.aspx", 1091, 131, False})
             ' The sprite URL is resolved on each render rather than stored, so it follows the
@@ -156,9 +157,9 @@ Namespace ASP
             __w.Write(Telerik.Web.SkinRegistrar.GetWebResourceUrl(Me.Page, GetType(RadGrid), "Telerik.Web.UI.Skins.Metro.Common.radActionsSprite.png"))
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
             Me.__PageInspector_BeginRenderTracing(New Object() {__w, "/Passwordstate8/hosts/hosts/importfailures.aspx", 1222, 440, True})
-            ' Continues at offset 349, exactly where the first chunk ended, for 440 more bytes
-            ' (349 to 789). Both offsets must stay contiguous with the resource read in New.
-            Me.WriteUTF8ResourceString(__w, 349, 440, True)
+            ' Continues at offset 198, exactly where the first chunk ended, for 294 more bytes
+            ' (198 to 492). Both offsets must stay contiguous with the resource read in New.
+            Me.WriteUTF8ResourceString(__w, 198, 294, True)
             Me.__PageInspector_EndRenderTracing(New Object() {__w})
         End Sub
 
@@ -167,7 +168,7 @@ Namespace ASP
             ' The order of the children below is the order they render in the head: the two
             ' stylesheets, the scripts, the title, litHead, then the style block.
             Dim head As New HtmlHead("head")
-            Head1 = head
+            MyBase.Head1 = head
             head.ID = "Head1"
             Dim parser As IParserAccessor = head
             parser.AddParsedSubObject(Me.__BuildControl__control3())
@@ -273,7 +274,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControlImage2() As WebControls.Image
             Dim image As New WebControls.Image()
-            Image2 = image
+            MyBase.Image2 = image
             image.ApplyStyleSheetSkin(Me)
             image.ID = "Image2"
             image.ImageUrl = "~/images/black-hosts-16.png"
@@ -577,7 +578,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControlContinueButton() As WebControls.LinkButton
             Dim button As New WebControls.LinkButton()
-            ContinueButton = button
+            MyBase.ContinueButton = button
             button.ApplyStyleSheetSkin(Me)
             button.ID = "ContinueButton"
             button.CssClass = "stLink"
@@ -630,7 +631,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControlform1() As HtmlForm
             Dim form As New HtmlForm()
-            form1 = form
+            MyBase.form1 = form
             form.ID = "form1"
             Dim parser As IParserAccessor = form
             parser.AddParsedSubObject(Me.__BuildControl__control9())
