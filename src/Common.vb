@@ -23,7 +23,7 @@ Namespace Passwordstate
         ''' keeps every table.
         ''' </summary>
         Public Shared Function QueryImportErrors(ByVal tables As String()) As DataTable
-            Using command As DbCommand = CreateCommand("SELECT ImportDate, ImportTable, Description FROM ImportErrors WHERE UserID = @UserID")
+            Using command As DbCommand = CreateCommand("SELECT ImportDate, ImportTable, Description FROM ImportErrors WHERE UserID = @UserID"), connection As DbConnection = command.Connection
                 If tables.Length > 0 Then
                     Dim names As New List(Of String)
                     For i As Integer = 0 To tables.Length - 1
@@ -34,7 +34,7 @@ Namespace Passwordstate
                 End If
                 command.CommandText &= " ORDER BY ImportDate"
                 Dim errors As New DataTable()
-                Using reader As DbDataReader = command.ExecuteReader(CommandBehavior.CloseConnection)
+                Using reader As DbDataReader = command.ExecuteReader()
                     errors.Load(reader)
                 End Using
                 Return errors

@@ -59,7 +59,7 @@ Public Class ImportFailuresTests
         Dim page As String = New Browser(user, "1920x1080").GetPage(Url)
         Assert.Contains("<th><a href=""javascript:__doPostBack('RadGrid1','Sort$ImportDate')"">Date</a></th><th><a href=""javascript:__doPostBack('RadGrid1','Sort$ImportTable')"">Table</a></th><th><a href=""javascript:__doPostBack('RadGrid1','Sort$Description')"">Description</a></th>", page)
         Assert.Equal({"HostTypes | Unknown host type", "Hosts | &lt;b&gt;Bad&lt;/b&gt; host name"}, Rows(page))
-        Assert.Contains(">" & New DateTime(2025, 12, 31).ToString(Globalization.CultureInfo.InvariantCulture) & "</td>", page)
+        Assert.Contains(">" & New DateTime(2025, 12, 31).ToString() & "</td>", page)
     End Sub
 
     <Fact>
