@@ -22,11 +22,6 @@ Public Class ImportFailuresTests
         Return Regex.Matches(html, "<tr>\s*<td>[^<]*</td><td>([^<]*)</td><td>([^<]*)</td>").Cast(Of Match)().Select(Function(row) row.Groups(1).Value & " | " & row.Groups(2).Value).ToArray()
     End Function
 
-    Private Shared Function Html(ByVal response As HttpResponseMessage) As String
-        Assert.Equal(HttpStatusCode.OK, response.StatusCode)
-        Return response.Content.ReadAsStringAsync().Result
-    End Function
-
     <Fact>
     Public Sub ShowsTheOutcomeOfTheImport()
         Dim browser As New Browser(NewUser(), "1920x1080")
@@ -73,14 +68,14 @@ Public Class ImportFailuresTests
         Dim page As String = browser.GetPage(Url)
         Assert.Equal({"Gamma | first", "Alpha | second"}, Rows(page))
 
-        page = Html(browser.PostBack(Url, page, "RadGrid1", "Page$1"))
+        page = Browser.Html(browser.PostBack(Url, page, "RadGrid1", "Page$1"))
         Assert.Equal({"Beta | third"}, Rows(page))
-        page = Html(browser.PostBack(Url, page, "RadGrid1", "Page$0"))
-        page = Html(browser.PostBack(Url, page, "RadGrid1", "Sort$ImportTable"))
+        page = Browser.Html(browser.PostBack(Url, page, "RadGrid1", "Page$0"))
+        page = Browser.Html(browser.PostBack(Url, page, "RadGrid1", "Sort$ImportTable"))
         Assert.Equal({"Alpha | second", "Beta | third"}, Rows(page))
-        page = Html(browser.PostBack(Url, page, "RadGrid1", "Sort$ImportTable"))
+        page = Browser.Html(browser.PostBack(Url, page, "RadGrid1", "Sort$ImportTable"))
         Assert.Equal({"Gamma | first", "Beta | third"}, Rows(page))
-        page = Html(browser.PostBack(Url, page, "RadGrid1", "Page$1"))
+        page = Browser.Html(browser.PostBack(Url, page, "RadGrid1", "Page$1"))
         Assert.Equal({"Alpha | second"}, Rows(page))
     End Sub
 

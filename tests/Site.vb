@@ -68,7 +68,11 @@ Public Class Browser
     End Function
 
     Public Function GetPage(ByVal url As String) As String
-        Dim response As HttpResponseMessage = GetResponse(url)
+        Return Html(GetResponse(url))
+    End Function
+
+    ''' <summary>The page a response brings, which must have answered 200.</summary>
+    Public Shared Function Html(ByVal response As HttpResponseMessage) As String
         Assert.Equal(HttpStatusCode.OK, response.StatusCode)
         Return response.Content.ReadAsStringAsync().Result
     End Function
