@@ -129,7 +129,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControllitHead() As WebControls.Literal
             Dim literal As New WebControls.Literal()
-            MyBase.litHead = literal
+            litHead = literal
             literal.ID = "litHead"
             Me.__PageInspector_SetTraceData(New Object() {literal, Nothing, 660, 43, False})
             Return literal
@@ -168,7 +168,7 @@ Namespace ASP
             ' The order of the children below is the order they render in the head: the two
             ' stylesheets, the scripts, the title, litHead, then the style block.
             Dim head As New HtmlHead("head")
-            MyBase.Head1 = head
+            Head1 = head
             head.ID = "Head1"
             Dim parser As IParserAccessor = head
             parser.AddParsedSubObject(Me.__BuildControl__control3())
@@ -274,7 +274,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControlImage2() As WebControls.Image
             Dim image As New WebControls.Image()
-            MyBase.Image2 = image
+            Image2 = image
             image.ApplyStyleSheetSkin(Me)
             image.ID = "Image2"
             image.ImageUrl = "~/images/black-hosts-16.png"
@@ -578,7 +578,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControlContinueButton() As WebControls.LinkButton
             Dim button As New WebControls.LinkButton()
-            MyBase.ContinueButton = button
+            ContinueButton = button
             button.ApplyStyleSheetSkin(Me)
             button.ID = "ContinueButton"
             button.CssClass = "stLink"
@@ -631,7 +631,7 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Function __BuildControlform1() As HtmlForm
             Dim form As New HtmlForm()
-            MyBase.form1 = form
+            form1 = form
             form.ID = "form1"
             Dim parser As IParserAccessor = form
             parser.AddParsedSubObject(Me.__BuildControl__control9())
