@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports System.Reflection
 Imports System.Web
 Imports System.Web.UI
@@ -348,10 +347,8 @@ Namespace ASP
         ''' ImportDate becomes text through ToString in the current culture before encoding.
         ''' </summary>
         Public Sub __DataBind__control23(ByVal sender As Object, ByVal e As EventArgs)
-            Dim Container As GridItem
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Container = CType(target.BindingContainer, GridItem)
-            target.SetDataBoundString(0, Convert.ToString(HttpUtility.HtmlEncode(Me.Eval("ImportDate")), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Me.Eval("ImportDate")))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -394,10 +391,8 @@ Namespace ASP
         ''' Same one-way, HTML-encoded binding as the date column, for the ImportTable field.
         ''' </summary>
         Public Sub __DataBind__control27(ByVal sender As Object, ByVal e As EventArgs)
-            Dim Container As GridItem
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Container = CType(target.BindingContainer, GridItem)
-            target.SetDataBoundString(0, Convert.ToString(HttpUtility.HtmlEncode(Me.Eval("ImportTable")), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Me.Eval("ImportTable")))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -438,10 +433,8 @@ Namespace ASP
         ''' text.
         ''' </summary>
         Public Sub __DataBind__control31(ByVal sender As Object, ByVal e As EventArgs)
-            Dim Container As GridItem
             Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
-            Container = CType(target.BindingContainer, GridItem)
-            target.SetDataBoundString(0, Convert.ToString(HttpUtility.HtmlEncode(Me.Eval("Description")), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, HttpUtility.HtmlEncode(Me.Eval("Description")))
         End Sub
 
         <DebuggerNonUserCode()>
